@@ -1,0 +1,13 @@
+<Serializable>
+Public Class Cls_ColorControllerProperties
+
+    ''' <summary>
+    ''' The capability constructor adds the single "color" property.
+    ''' </summary>
+    Public Property supported As List(Of Cls_Supported) = New List(Of Cls_Supported)
+    Public Property proactivelyReported As Boolean = False
+    Public Property retrievable As Boolean = False
+    Public Property nonControllable As Boolean = False
+
+
+End Class

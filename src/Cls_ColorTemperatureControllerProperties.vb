@@ -1,0 +1,11 @@
+<Serializable>
+Public Class Cls_ColorTemperatureControllerProperties
+
+    ''' <summary>
+    ''' The capability constructor adds "colorTemperatureInKelvin" here.
+    ''' </summary>
+    Public Property supported As List(Of Cls_Supported) = New List(Of Cls_Supported)
+    Public Property proactivelyReported As Boolean = False
+    Public Property retrievable As Boolean = False
+    Public Property nonControllable As Boolean = False
+End Class

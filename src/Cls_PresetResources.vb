@@ -1,0 +1,5 @@
+<Serializable()>
+Public Class Cls_PresetResources
+
+    Public Property friendlyNames As Object()
+End Class

@@ -1,0 +1,19 @@
+Public Class frm_NewSupportedMode
+
+    Public sm As Cls_SupportedModes
+
+    Public Sub Init()
+        TextBox1.Text = sm.value
+    End Sub
+
+    Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Click
+        sm.value = TextBox1.Text
+        MyBase.Dispose()
+        DialogResult = System.Windows.Forms.DialogResult.OK
+    End Sub
+
+    Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
+        MyBase.Dispose()
+        DialogResult = System.Windows.Forms.DialogResult.Cancel
+    End Sub
+End Class
