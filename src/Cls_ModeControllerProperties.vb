@@ -14,3 +14,10 @@ Public Class Cls_ModeControllerProperties
     End Sub
 
 End Class
+
+<Serializable>
+Public Class Cls_ModeControllerConfiguration
+    Public Property ordered As Boolean = False
+    Public Property supportedModes As List(Of Cls_SupportedModes) = New List(Of Cls_SupportedModes)
+
+End Class

@@ -8,8 +8,8 @@ Public Class frm_NewSupportedMode
 
     Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Click
         sm.value = TextBox1.Text
-        MyBase.Dispose()
         DialogResult = System.Windows.Forms.DialogResult.OK
+        MyBase.Dispose()
     End Sub
 
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click

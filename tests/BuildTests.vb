@@ -1,0 +1,104 @@
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Globals.Init fills dictionaries and may run only once per process.
+''' </summary>
+Friend Module Setup
+    Sub InitOnce()
+        If Globals.ImplementedFunctions.Count = 0 Then Globals.Init()
+    End Sub
+
+    ''' <summary>
+    ''' Runs a step from the message loop of the dialog that opens next.
+    ''' </summary>
+    Sub InDialog(stepInDialog As Action)
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               t.Dispose()
+                               stepInDialog()
+                           End Sub
+        t.Start()
+    End Sub
+
+    ''' <summary>
+    ''' Two devices, the first with a power, an input and a mode controller; the second disabled.
+    ''' </summary>
+    Function TwoDevices() As Cls_ResponseObjects
+        InitOnce()
+        Dim ro As New Cls_ResponseObjects
+        ro.event = New Cls_event
+        ro.event.header = New Cls_Header
+        ro.event.payload = New Cls_Payload
+        Dim d As New Cls_Endpoint With {.endpointId = "1", .friendlyName = "Fernseher"}
+        d.displayCategories.Add("TV")
+        d.capabilities.Add(Globals.ImplementedFunctions("Cls_PowerControllerCapability").CreateNew(""))
+        Dim ic As Cls_InputControllerCapability = Globals.ImplementedFunctions("Cls_InputControllerCapability").CreateNew("")
+        ic.Inputs.Add(New Cls_InputControllerInputs("HDMI 1"))
+        d.capabilities.Add(ic)
+        Dim mc As Cls_ModeControllerCapability = Globals.ImplementedFunctions("Cls_ModeControllerCapability").CreateNew("")
+        mc.instance = "Wash.Cycle"
+        mc.capabilityResources.friendlyNames.Add(New Cls_FriendlyNames(e_FriendlyName_Type.text, "Waschgang"))
+        Dim sm As New Cls_SupportedModes With {.value = "Wash.Cycle.Delicates"}
+        sm.modeResources.friendlyNames.Add(New Cls_FriendlyNames(e_FriendlyName_Type.asset, "Alexa.Value.Delicate"))
+        mc.configuration.supportedModes.Add(sm)
+        d.capabilities.Add(mc)
+        ro.event.payload.AddEndpoint(d)
+        ro.event.payload.AddEndpoint(New Cls_Endpoint With {.endpointId = "2", .friendlyName = "Aus", .enabled = False})
+        Return ro
+    End Function
+End Module
+
+Public Class BuildTests
+
+    <Fact>
+    Sub DiscoveryJsonListsEnabledDevicesWithEachCapabilitysOwnProperties()
+        Globals.myResponses = TwoDevices()
+        Dim ev = JsonDocument.Parse(Webserver2.BuildResponseJson()).RootElement.GetProperty("event")
+        Assert.Equal("Discover.Response", ev.GetProperty("header").GetProperty("name").GetString())
+        Dim eps = ev.GetProperty("payload").GetProperty("endpoints")
+        Assert.Equal(1, eps.GetArrayLength())
+        Assert.Equal(1, Webserver2.DeviceCount)
+        Dim ep = eps(0)
+        Assert.False(ep.TryGetProperty("enabled", Nothing))
+        Assert.Equal("TV", ep.GetProperty("displayCategories")(0).GetString())
+        Dim caps = ep.GetProperty("capabilities")
+        Assert.Equal("powerState", caps(0).GetProperty("properties").GetProperty("supported")(0).GetProperty("name").GetString())
+        Assert.Equal("HDMI 1", caps(1).GetProperty("Inputs")(0).GetProperty("name").GetString())
+        Dim mode = caps(2)
+        Assert.Equal("Alexa.ModeController", mode.GetProperty("interface").GetString())
+        Assert.Equal("Wash.Cycle", mode.GetProperty("instance").GetString())
+        Assert.Equal("Waschgang", mode.GetProperty("capabilityResources").GetProperty("friendlyNames")(0).GetProperty("value").GetProperty("text").GetString())
+        Dim sm = mode.GetProperty("configuration").GetProperty("supportedModes")(0)
+        Assert.Equal("Wash.Cycle.Delicates", sm.GetProperty("value").GetString())
+        Assert.Equal("asset", sm.GetProperty("modeResources").GetProperty("friendlyNames")(0).GetProperty("@type").GetString())
+    End Sub
+
+    <Fact>
+    Sub SaveAndLoadKeepAllDevices()
+        Globals.myResponses = TwoDevices()
+        Dim before As String = Globals.myResponses.CreateJSON(Globals.NiceJSON)
+        Dim file As String = IO.Path.GetTempFileName()
+        Globals.Serialize(file)
+        Globals.myResponses = Nothing
+        Globals.DeSerialize(file)
+        IO.File.Delete(file)
+        Assert.Equal(before, Globals.myResponses.CreateJSON(Globals.NiceJSON))
+        Assert.False(Globals.myResponses.event.payload.endpoints(1).enabled)
+        Assert.Equal("Cls_ModeControllerCapability", Globals.myResponses.event.payload.endpoints(0).capabilities(2).GetClassName())
+    End Sub
+
+    <Fact>
+    Sub SupportedModeDialogAnswersOkWithTypedValue()
+        Dim sm As New Cls_SupportedModes With {.value = "alt"}
+        Dim frm As New frm_NewSupportedMode With {.sm = sm}
+        frm.Init()
+        Assert.Equal("alt", frm.TextBox1.Text)
+        InDialog(Sub()
+                      frm.TextBox1.Text = "Position.Up"
+                      frm.btnOK.PerformClick()
+                  End Sub)
+        Assert.Equal(DialogResult.OK, frm.ShowDialog())
+        Assert.Equal("Position.Up", sm.value)
+    End Sub
+
+End Class
