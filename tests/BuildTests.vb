@@ -1,53 +1,3 @@
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
-''' <summary>
-''' Globals.Init fills dictionaries and may run only once per process.
-''' </summary>
-Friend Module Setup
-    Sub InitOnce()
-        If Globals.ImplementedFunctions.Count = 0 Then Globals.Init()
-    End Sub
-
-    ''' <summary>
-    ''' Runs a step from the message loop of the dialog that opens next.
-    ''' </summary>
-    Sub InDialog(stepInDialog As Action)
-        Dim t As New Timer With {.Interval = 200}
-        AddHandler t.Tick, Sub()
-                               t.Dispose()
-                               stepInDialog()
-                           End Sub
-        t.Start()
-    End Sub
-
-    ''' <summary>
-    ''' Two devices, the first with a power, an input and a mode controller; the second disabled.
-    ''' </summary>
-    Function TwoDevices() As Cls_ResponseObjects
-        InitOnce()
-        Dim ro As New Cls_ResponseObjects
-        ro.event = New Cls_event
-        ro.event.header = New Cls_Header
-        ro.event.payload = New Cls_Payload
-        Dim d As New Cls_Endpoint With {.endpointId = "1", .friendlyName = "Fernseher"}
-        d.displayCategories.Add("TV")
-        d.capabilities.Add(Globals.ImplementedFunctions("Cls_PowerControllerCapability").CreateNew(""))
-        Dim ic As Cls_InputControllerCapability = Globals.ImplementedFunctions("Cls_InputControllerCapability").CreateNew("")
-        ic.Inputs.Add(New Cls_InputControllerInputs("HDMI 1"))
-        d.capabilities.Add(ic)
-        Dim mc As Cls_ModeControllerCapability = Globals.ImplementedFunctions("Cls_ModeControllerCapability").CreateNew("")
-        mc.instance = "Wash.Cycle"
-        mc.capabilityResources.friendlyNames.Add(New Cls_FriendlyNames(e_FriendlyName_Type.text, "Waschgang"))
-        Dim sm As New Cls_SupportedModes With {.value = "Wash.Cycle.Delicates"}
-        sm.modeResources.friendlyNames.Add(New Cls_FriendlyNames(e_FriendlyName_Type.asset, "Alexa.Value.Delicate"))
-        mc.configuration.supportedModes.Add(sm)
-        d.capabilities.Add(mc)
-        ro.event.payload.AddEndpoint(d)
-        ro.event.payload.AddEndpoint(New Cls_Endpoint With {.endpointId = "2", .friendlyName = "Aus", .enabled = False})
-        Return ro
-    End Function
-End Module
-
 Public Class BuildTests
 
     <Fact>
@@ -93,11 +43,13 @@ Public Class BuildTests
         Dim frm As New frm_NewSupportedMode With {.sm = sm}
         frm.Init()
         Assert.Equal("alt", frm.TextBox1.Text)
-        InDialog(Sub()
-                      frm.TextBox1.Text = "Position.Up"
-                      frm.btnOK.PerformClick()
-                  End Sub)
-        Assert.Equal(DialogResult.OK, frm.ShowDialog())
+        Dim result As DialogResult
+        InDialog(Sub() result = frm.ShowDialog(),
+                 Sub()
+                     frm.TextBox1.Text = "Position.Up"
+                     frm.btnOK.PerformClick()
+                 End Sub)
+        Assert.Equal(DialogResult.OK, result)
         Assert.Equal("Position.Up", sm.value)
     End Sub
 
