@@ -52,6 +52,12 @@ Partial Class Frm_Main
         Me.btnDeleteMode = New System.Windows.Forms.Button()
         Me.btnModeValueNames = New System.Windows.Forms.Button()
         Me.txtJson = New System.Windows.Forms.TextBox()
+        Me.btnStartServer = New System.Windows.Forms.Button()
+        Me.btnStopServer = New System.Windows.Forms.Button()
+        Me.btnFirewall = New System.Windows.Forms.Button()
+        Me.txtLog = New System.Windows.Forms.TextBox()
+        Me.components = New System.ComponentModel.Container()
+        Me.tmrLog = New System.Windows.Forms.Timer(Me.components)
         Me.grpMode.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -310,18 +316,65 @@ Partial Class Frm_Main
         'txtJson
         '
         Me.txtJson.Location = New System.Drawing.Point(12, 450)
-        Me.txtJson.Size = New System.Drawing.Size(858, 200)
+        Me.txtJson.Size = New System.Drawing.Size(420, 200)
         Me.txtJson.Multiline = True
         Me.txtJson.ReadOnly = True
         Me.txtJson.ScrollBars = System.Windows.Forms.ScrollBars.Both
         Me.txtJson.Name = "txtJson"
         Me.txtJson.TabIndex = 22
         '
+        'btnStartServer
+        '
+        Me.btnStartServer.Location = New System.Drawing.Point(590, 418)
+        Me.btnStartServer.Size = New System.Drawing.Size(90, 23)
+        Me.btnStartServer.Text = "Server starten"
+        Me.btnStartServer.Name = "btnStartServer"
+        Me.btnStartServer.TabIndex = 29
+        Me.btnStartServer.UseVisualStyleBackColor = True
+        '
+        'btnStopServer
+        '
+        Me.btnStopServer.Enabled = False
+        Me.btnStopServer.Location = New System.Drawing.Point(686, 418)
+        Me.btnStopServer.Size = New System.Drawing.Size(90, 23)
+        Me.btnStopServer.Text = "Server stoppen"
+        Me.btnStopServer.Name = "btnStopServer"
+        Me.btnStopServer.TabIndex = 30
+        Me.btnStopServer.UseVisualStyleBackColor = True
+        '
+        'btnFirewall
+        '
+        Me.btnFirewall.Location = New System.Drawing.Point(782, 418)
+        Me.btnFirewall.Size = New System.Drawing.Size(88, 23)
+        Me.btnFirewall.Text = "Firewall öffnen"
+        Me.btnFirewall.Name = "btnFirewall"
+        Me.btnFirewall.TabIndex = 31
+        Me.btnFirewall.UseVisualStyleBackColor = True
+        '
+        'txtLog
+        '
+        Me.txtLog.Location = New System.Drawing.Point(450, 450)
+        Me.txtLog.Size = New System.Drawing.Size(420, 200)
+        Me.txtLog.Multiline = True
+        Me.txtLog.ReadOnly = True
+        Me.txtLog.ScrollBars = System.Windows.Forms.ScrollBars.Both
+        Me.txtLog.Name = "txtLog"
+        Me.txtLog.TabIndex = 32
+        '
+        'tmrLog
+        '
+        Me.tmrLog.Enabled = True
+        Me.tmrLog.Interval = 500
+        '
         'Frm_Main
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(882, 662)
+        Me.Controls.Add(Me.txtLog)
+        Me.Controls.Add(Me.btnFirewall)
+        Me.Controls.Add(Me.btnStopServer)
+        Me.Controls.Add(Me.btnStartServer)
         Me.Controls.Add(Me.txtJson)
         Me.Controls.Add(Me.grpMode)
         Me.Controls.Add(Me.lvInputs)
@@ -384,4 +437,9 @@ Partial Class Frm_Main
     Friend WithEvents btnDeleteMode As Button
     Friend WithEvents btnModeValueNames As Button
     Friend WithEvents txtJson As TextBox
+    Friend WithEvents btnStartServer As Button
+    Friend WithEvents btnStopServer As Button
+    Friend WithEvents btnFirewall As Button
+    Friend WithEvents txtLog As TextBox
+    Friend WithEvents tmrLog As Timer
 End Class

@@ -205,4 +205,30 @@ Public Class Frm_Main
     Private Sub btnJson_Click(sender As Object, e As EventArgs) Handles btnJson.Click
         txtJson.Text = Webserver2.BuildNiceResponseJson()
     End Sub
+
+    Private Sub btnStartServer_Click(sender As Object, e As EventArgs) Handles btnStartServer.Click
+        Webserver2.StartWebServer()
+        btnStartServer.Enabled = False
+        btnStopServer.Enabled = True
+    End Sub
+
+    Private Sub btnStopServer_Click(sender As Object, e As EventArgs) Handles btnStopServer.Click
+        Webserver2.StopWebserver()
+        btnStopServer.Enabled = False
+        btnStartServer.Enabled = True
+    End Sub
+
+    Private Sub btnFirewall_Click(sender As Object, e As EventArgs) Handles btnFirewall.Click
+        Webserver2.OpenFirewall()
+    End Sub
+
+    ''' <summary>
+    ''' Follows Webserver2's log, which requests add to from another thread.
+    ''' </summary>
+    Private Sub tmrLog_Tick(sender As Object, e As EventArgs) Handles tmrLog.Tick
+        If txtLog.Lines.Length = Webserver2.myLog.Count Then Exit Sub
+        txtLog.Lines = Webserver2.myLog.ToArray
+        txtLog.SelectionStart = txtLog.TextLength
+        txtLog.ScrollToCaret()
+    End Sub
 End Class
