@@ -2,7 +2,7 @@ Public Class BuildTests
 
     <Fact>
     Sub DiscoveryJsonListsEnabledDevicesWithEachCapabilitysOwnProperties()
-        Globals.myResponses = TwoDevices()
+        StartWithTwoDevices()
         Dim ev = JsonDocument.Parse(Webserver2.BuildResponseJson()).RootElement.GetProperty("event")
         Assert.Equal("Discover.Response", ev.GetProperty("header").GetProperty("name").GetString())
         Dim eps = ev.GetProperty("payload").GetProperty("endpoints")
@@ -25,7 +25,7 @@ Public Class BuildTests
 
     <Fact>
     Sub SaveAndLoadKeepAllDevices()
-        Globals.myResponses = TwoDevices()
+        StartWithTwoDevices()
         Dim before As String = Globals.myResponses.CreateJSON(Globals.NiceJSON)
         Dim file As String = IO.Path.GetTempFileName()
         Globals.Serialize(file)

@@ -36,14 +36,11 @@ Friend Module Setup
     End Function
 
     ''' <summary>
-    ''' Two devices, the first with a power, an input and a mode controller; the second disabled.
+    ''' Starts with two devices, the first with a power, an input and a mode controller; the second
+    ''' disabled.
     ''' </summary>
-    Function TwoDevices() As Cls_ResponseObjects
+    Sub StartWithTwoDevices()
         StartedMain()
-        Dim ro As New Cls_ResponseObjects
-        ro.event = New Cls_event
-        ro.event.header = New Cls_Header
-        ro.event.payload = New Cls_Payload
         Dim d As New Cls_Endpoint With {.endpointId = "1", .friendlyName = "Fernseher"}
         d.displayCategories.Add("TV")
         d.capabilities.Add(Globals.ImplementedFunctions("Cls_PowerControllerCapability").CreateNew(""))
@@ -57,8 +54,7 @@ Friend Module Setup
         sm.modeResources.friendlyNames.Add(New Cls_FriendlyNames(e_FriendlyName_Type.asset, "Alexa.Value.Delicate"))
         mc.configuration.supportedModes.Add(sm)
         d.capabilities.Add(mc)
-        ro.event.payload.AddEndpoint(d)
-        ro.event.payload.AddEndpoint(New Cls_Endpoint With {.endpointId = "2", .friendlyName = "Aus", .enabled = False})
-        Return ro
-    End Function
+        myResponses.event.payload.AddEndpoint(d)
+        myResponses.event.payload.AddEndpoint(New Cls_Endpoint With {.endpointId = "2", .friendlyName = "Aus", .enabled = False})
+    End Sub
 End Module
