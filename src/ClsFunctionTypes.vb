@@ -85,6 +85,7 @@ Public Class ClsFunctionTypes
             Case Else
 
                 MsgBox("Unknown Controller: " & FunctionClass)
+                Return Nothing
 
         End Select
 

@@ -16,8 +16,6 @@ Public Class Cls_BrightnessControllerCapability
         [interface] = "Alexa.BrightnessController"
 
         properties.supported.Add(New Cls_Supported("brightness"))
-        ' Declares the delta too, matching the AdjustBrightness sample above.
-        properties.supported.Add(New Cls_Supported("brightnessDelta"))
     End Sub
 
 

@@ -74,7 +74,7 @@ Public Class FrmNewFriendlyName
     Sub Init()
         cmbType.SelectedItem = fn.type
         txtText.Text = fn.value.text
-        cmbAsset.SelectedText = fn.value.assetId
+        cmbAsset.SelectedItem = fn.value.assetId
         ' Called directly so the visible input and its label match the type even when setting
         ' SelectedItem raises no change event.
         cmbType_SelectedIndexChanged(Nothing, Nothing)

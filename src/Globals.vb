@@ -68,11 +68,31 @@ Module Globals 'Global Variables
 
     Public Sub DeSerialize(file As String)
         myResponses = Nothing
-        Dim formatter As New BinaryFormatter()
+        Dim formatter As New BinaryFormatter() With {.Binder = New DevicesFileBinder}
         Using stream2 As Stream = New FileStream(file, FileMode.Open, FileAccess.Read, FileShare.Read)
             myResponses = CType(formatter.Deserialize(stream2), Cls_ResponseObjects)
         End Using
     End Sub
+
+    ''' <summary>
+    ''' Lets the devices file make only this program's classes, the lists that hold them and plain
+    ''' values; any other class is refused before it is made.
+    ''' </summary>
+    Private Class DevicesFileBinder
+        Inherits Runtime.Serialization.SerializationBinder
+
+        Public Overrides Function BindToType(assemblyName As String, typeName As String) As Type
+            Dim t As Type = Type.GetType(typeName & ", " & assemblyName)
+            If t Is Nothing OrElse Not Allowed(t) Then Throw New Runtime.Serialization.SerializationException("Not allowed in the devices file: " & typeName)
+            Return t
+        End Function
+
+        Private Shared Function Allowed(t As Type) As Boolean
+            If t.IsArray Then Return Allowed(t.GetElementType)
+            If t.IsGenericType Then Return t.GetGenericTypeDefinition Is GetType(List(Of )) AndAlso t.GetGenericArguments.All(AddressOf Allowed)
+            Return t.Assembly Is GetType(Cls_ResponseObjects).Assembly OrElse t.IsPrimitive OrElse t Is GetType(String) OrElse t Is GetType(Object) OrElse t Is GetType(TriState)
+        End Function
+    End Class
 
     Public Sub test(mc As Cls_ModeControllerCapability)
 

@@ -31,7 +31,15 @@ Public NotInheritable Class Webserver2
     Public Shared Sub NewContext(iar As IAsyncResult)
         Dim l As HttpListener = CType(iar.AsyncState, HttpListener)
         If l.IsListening Then
-            ProcessRequest(l.EndGetContext(iar))
+            Dim context As HttpListenerContext = l.EndGetContext(iar)
+            Try
+                ProcessRequest(context)
+            Catch ex As Exception
+                ' A request that cannot be answered gets an error; the server goes on listening.
+                Log("Error: " & ex.Message)
+                context.Response.StatusCode = 500
+                context.Response.Close()
+            End Try
             listener.BeginGetContext(New AsyncCallback(AddressOf NewContext), listener)
         Else
             l.Close()
@@ -52,8 +60,8 @@ Public NotInheritable Class Webserver2
             responseOutput.Write(buffer, 0, buffer.Length)
             Log("Responding with " & DeviceCount & " device(s)")
             Log("------------------------------------ ")
-            context.Response.Close()
         End If
+        context.Response.Close()
     End Sub
 
     Public Shared Function BuildNiceResponseJson() As String

@@ -13,7 +13,7 @@ Public Class frm_NewSupportedMode
     End Sub
 
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
-        MyBase.Dispose()
         DialogResult = System.Windows.Forms.DialogResult.Cancel
+        MyBase.Dispose()
     End Sub
 End Class

@@ -21,6 +21,9 @@ Public Class BuildTests
         Dim sm = mode.GetProperty("configuration").GetProperty("supportedModes")(0)
         Assert.Equal("Wash.Cycle.Delicates", sm.GetProperty("value").GetString())
         Assert.Equal("asset", sm.GetProperty("modeResources").GetProperty("friendlyNames")(0).GetProperty("@type").GetString())
+        Dim brightness = caps(3).GetProperty("properties")
+        Assert.Equal({"brightness"}, brightness.GetProperty("supported").EnumerateArray.Select(Function(p) p.GetProperty("name").GetString()))
+        Assert.Equal(JsonValueKind.False, brightness.GetProperty("nonControllable").ValueKind)
     End Sub
 
     <Fact>
@@ -31,10 +34,14 @@ Public Class BuildTests
         Globals.Serialize(file)
         Globals.myResponses = Nothing
         Globals.DeSerialize(file)
-        IO.File.Delete(file)
         Assert.Equal(before, Globals.myResponses.CreateJSON(Globals.NiceJSON))
         Assert.False(Globals.myResponses.event.payload.endpoints(1).enabled)
         Assert.Equal("Cls_ModeControllerCapability", Globals.myResponses.event.payload.endpoints(0).capabilities(2).GetClassName())
+        ' A file that holds any other class is refused before that class is made.
+        Globals.myResponses.event.payload.endpoints(0).capabilities.Add(New Text.StringBuilder("fremd"))
+        Globals.Serialize(file)
+        Assert.Throws(Of Runtime.Serialization.SerializationException)(Sub() Globals.DeSerialize(file))
+        IO.File.Delete(file)
     End Sub
 
     <Fact>

@@ -55,6 +55,11 @@ Public Class MainWindowTests
                      If box IsNot m Then box.Close()
                  End Sub)
         Assert.NotNull(refusal)
+        ' A class name that no case knows gives the message and no capability.
+        Dim unknown As Object = "?"
+        InDialog(Sub() unknown = New ClsFunctionTypes("?", "Cls_Unknown", False).CreateNew(""),
+                 Sub() Application.OpenForms.Cast(Of Form).Last.Close())
+        Assert.Null(unknown)
         AddCapability(m, "Mode Regler")
         AddCapability(m, "Mode Regler")
         Assert.Equal({"Alexa", "Alexa.PowerController", "Alexa.ModeController", "Alexa.ModeController"}, CapabilityTexts(m))
@@ -128,6 +133,11 @@ Public Class MainWindowTests
         Dim name As Cls_FriendlyNames = mc.capabilityResources.friendlyNames.Single
         Assert.Equal({"Waschgang", "de-DE"}, {name.value.text, name.value.locale})
         Assert.Same(mc.configuration.supportedModes(0).modeResources.friendlyNames, modeNames)
+        ' An asset name opened again keeps its asset on OK.
+        Dim asset As New Cls_FriendlyNames(e_FriendlyName_Type.asset, "Alexa.Setting.Mode")
+        Dim edit As New FrmNewFriendlyName With {.fn = asset}
+        InDialog(Sub() edit.ShowDialog(), Sub() edit.btnOK.PerformClick())
+        Assert.Equal("Alexa.Setting.Mode", asset.value.assetId)
     End Sub
 
     <Fact>

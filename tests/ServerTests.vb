@@ -1,9 +1,24 @@
 Public Class ServerTests
 
-    Private Function Discover() As String
-        Dim directive As String = "{""directive"":{""header"":{""namespace"":""Alexa.Discovery"",""name"":""Discover"",""payloadVersion"":""3"",""messageId"":""" & Guid.NewGuid.ToString &
+    Private Function Post(body As String) As String
+        Dim request As Net.WebRequest = Net.WebRequest.Create("http://localhost:" & Global.AlexaDeviceGenerator.My.Settings.ListenPort & "/")
+        request.Method = "POST"
+        request.Timeout = 5000
+        Using w As New IO.StreamWriter(request.GetRequestStream)
+            w.Write(body)
+        End Using
+        Using r As New IO.StreamReader(request.GetResponse.GetResponseStream)
+            Return r.ReadToEnd
+        End Using
+    End Function
+
+    Private Function Directive(ns As String, name As String) As String
+        Return "{""directive"":{""header"":{""namespace"":""" & ns & """,""name"":""" & name & """,""payloadVersion"":""3"",""messageId"":""" & Guid.NewGuid.ToString &
             """},""payload"":{""scope"":{""type"":""BearerToken"",""token"":""stand-in-token""}}}}"
-        Return New Net.WebClient().UploadString("http://localhost:" & Global.AlexaDeviceGenerator.My.Settings.ListenPort & "/", directive)
+    End Function
+
+    Private Function Discover() As String
+        Return Post(Directive("Alexa.Discovery", "Discover"))
     End Function
 
     <Fact>
@@ -24,6 +39,11 @@ Public Class ServerTests
                 Application.DoEvents()
             Loop
             Assert.Contains("Responding with 1 device(s)", m.txtLog.Text)
+            ' Another directive is answered empty, and a body that is no directive does not stop
+            ' the server.
+            Assert.Equal("", Post(Directive("Alexa", "ReportState")))
+            Assert.Throws(Of Net.WebException)(Function() Post("kein JSON"))
+            Assert.Contains("Discover.Response", Discover())
         Finally
             m.btnStopServer.PerformClick()
         End Try

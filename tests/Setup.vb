@@ -36,8 +36,8 @@ Friend Module Setup
     End Function
 
     ''' <summary>
-    ''' Starts with two devices, the first with a power, an input and a mode controller; the second
-    ''' disabled.
+    ''' Starts with two devices, the first with a power, an input, a mode and a brightness controller;
+    ''' the second disabled.
     ''' </summary>
     Sub StartWithTwoDevices()
         StartedMain()
@@ -54,6 +54,7 @@ Friend Module Setup
         sm.modeResources.friendlyNames.Add(New Cls_FriendlyNames(e_FriendlyName_Type.asset, "Alexa.Value.Delicate"))
         mc.configuration.supportedModes.Add(sm)
         d.capabilities.Add(mc)
+        d.capabilities.Add(Globals.ImplementedFunctions("Cls_BrightnessControllerCapability").CreateNew(""))
         myResponses.event.payload.AddEndpoint(d)
         myResponses.event.payload.AddEndpoint(New Cls_Endpoint With {.endpointId = "2", .friendlyName = "Aus", .enabled = False})
     End Sub
