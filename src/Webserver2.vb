@@ -48,8 +48,8 @@ Public NotInheritable Class Webserver2
 
     Private Shared Sub ProcessRequest(context As HttpListenerContext)
         Log("New Request detected ...")
-        Dim e As cAlexaRequest = CType(JsonSerializer.Deserialize(New System.IO.StreamReader(context.Request.InputStream).ReadToEnd, Type.GetType("AlexaDeviceGenerator.cAlexaRequest")), cAlexaRequest)
-        If e.directive.header.namespace = "Alexa.Discovery" Then
+        Dim request As cAlexaRequest = JsonSerializer.Deserialize(Of cAlexaRequest)(New System.IO.StreamReader(context.Request.InputStream).ReadToEnd)
+        If request.directive.header.namespace = "Alexa.Discovery" Then
             Log("Alexa tries to discover devices")
             Dim s As String = BuildResponseJson()
             Dim buffer() As Byte = System.Text.Encoding.UTF8.GetBytes(s)
