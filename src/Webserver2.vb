@@ -108,16 +108,15 @@ Public NotInheritable Class Webserver2
 
     Public Shared Sub FWRule(d As NET_FW_RULE_DIRECTION_, fwaction As NET_FW_ACTION_, action As String)
         Try
-            Dim fwPolicy2 As INetFwRule
-            fwPolicy2 = CType(Activator.CreateInstance(Type.GetTypeFromProgID("HNetCfg.FWRule")), INetFwRule)
+            Dim rule As INetFwRule
+            rule = CType(Activator.CreateInstance(Type.GetTypeFromProgID("HNetCfg.FWRule")), INetFwRule)
 
-            fwPolicy2.Action = fwaction
-            fwPolicy2.Enabled = True
-            fwPolicy2.InterfaceTypes = "All"                'IF_Types
-            fwPolicy2.ApplicationName = Application.ExecutablePath
-            fwPolicy2.Name = Application.ProductName
+            rule.Action = fwaction
+            rule.Enabled = True
+            rule.InterfaceTypes = "All"                'IF_Types
+            rule.ApplicationName = Application.ExecutablePath
+            rule.Name = Application.ProductName
 
-            Dim currentProfiles As Object = Nothing
             Dim pol As NetFwTypeLib.INetFwPolicy2 = CType(
                 Activator.CreateInstance(
                     Type.GetTypeFromProgID("HNetCfg.FwPolicy2")
@@ -126,14 +125,14 @@ Public NotInheritable Class Webserver2
             )
 
             'Which Data?
-            fwPolicy2.Direction = d
+            rule.Direction = d
 
 
             'ADD OR REMOVE
             If action = "1" Then
-                pol.Rules.Add(fwPolicy2)
+                pol.Rules.Add(rule)
             Else
-                pol.Rules.Remove(fwPolicy2.Name)
+                pol.Rules.Remove(rule.Name)
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, "ERROR")
