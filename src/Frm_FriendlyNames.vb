@@ -24,7 +24,7 @@ Public Class Frm_FriendlyNames
         Next
     End Sub
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles btnDelete.Click
+    Private Sub btnDelete_Click(sender As Object, e As EventArgs) Handles btnDelete.Click
         If ListView1.SelectedItems.Count = 0 Then Exit Sub
 
         Dim fn As Cls_FriendlyNames = ListView1.SelectedItems(0).Tag
