@@ -61,16 +61,16 @@ Module Globals 'Global Variables
     Public Sub Serialize(file As String)
         Dim formatter As New BinaryFormatter()
 
-        Using stream2 As Stream = New FileStream(file, FileMode.Create, FileAccess.Write, FileShare.None)
-            formatter.Serialize(stream2, myResponses)
+        Using stream As Stream = New FileStream(file, FileMode.Create, FileAccess.Write, FileShare.None)
+            formatter.Serialize(stream, myResponses)
         End Using
     End Sub
 
     Public Sub DeSerialize(file As String)
         myResponses = Nothing
         Dim formatter As New BinaryFormatter() With {.Binder = New DevicesFileBinder}
-        Using stream2 As Stream = New FileStream(file, FileMode.Open, FileAccess.Read, FileShare.Read)
-            myResponses = CType(formatter.Deserialize(stream2), Cls_ResponseObjects)
+        Using stream As Stream = New FileStream(file, FileMode.Open, FileAccess.Read, FileShare.Read)
+            myResponses = CType(formatter.Deserialize(stream), Cls_ResponseObjects)
         End Using
     End Sub
 
