@@ -37,7 +37,7 @@ Public NotInheritable Class Webserver2
             Catch ex As Exception
                 ' A request that cannot be answered gets an error; the server goes on listening.
                 Log("Error: " & ex.Message)
-                context.Response.StatusCode = 500
+                context.Response.StatusCode = HttpStatusCode.InternalServerError
                 context.Response.Close()
             End Try
             listener.BeginGetContext(New AsyncCallback(AddressOf NewContext), listener)
@@ -53,7 +53,7 @@ Public NotInheritable Class Webserver2
             Log("Alexa tries to discover devices")
             Dim s As String = BuildResponseJson()
             Dim buffer() As Byte = System.Text.Encoding.UTF8.GetBytes(s)
-            context.Response.StatusCode = 200
+            context.Response.StatusCode = HttpStatusCode.OK
             context.Response.KeepAlive = False
             context.Response.ContentLength64 = buffer.Length
             Dim responseOutput As System.IO.Stream = context.Response.OutputStream
